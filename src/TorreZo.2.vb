@@ -1,0 +1,4 @@
+Partial Public Class TorreZo
+    Inherits System.Windows.Forms.Form
+
+End Class
