@@ -66,6 +66,8 @@ Partial Public Class TorreZo
             Me.SerNumDec.Enabled = True
             Me.chkAutoInc.Enabled = True
             Me.butWriteIDs.Enabled = True
+            Me.butWriteSettings.Enabled = True
+            Me.butAddToDevList.Enabled = True
             Me.butNext.Enabled = True
             Me.butClear.Enabled = True
             Me.SerNum.ReadOnly = False
@@ -89,6 +91,8 @@ Partial Public Class TorreZo
             Me.SerNumDec.Enabled = False
             Me.chkAutoInc.Enabled = False
             Me.butWriteIDs.Enabled = False
+            Me.butWriteSettings.Enabled = False
+            Me.butAddToDevList.Enabled = False
             Me.butNext.Enabled = False
             Me.butClear.Enabled = False
 

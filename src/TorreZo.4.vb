@@ -126,13 +126,12 @@ Partial Public Class TorreZo
             SerialPort.ReadBufferSize = 512
             SerialPort.WriteBufferSize = 68
 
-            ' Raise DataReceived as soon as a single byte arrives.
-            SerialPort.ReceivedBytesThreshold = 1
+            ' ReceivedBytesThreshold (1) and DiscardNull (False) stay at their defaults: Mono's
+            ' SerialPort throws NotImplementedException from both setters.
 
             SerialPort.ReadTimeout = 100
             SerialPort.WriteTimeout = 100
 
-            SerialPort.DiscardNull = False
             SerialPort.Open()
 
             ComStatus.Text = "Port is Open"
