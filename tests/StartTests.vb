@@ -96,6 +96,8 @@ Public Class RadioTests
                  ' An unset ID (FFFF) is refused.
                  form.butID2_Click(Nothing, Nothing)
                  Assert.Equal("100", form.lblID.Text)
+                 ' The ID is a setting that the next start keeps.
+                 form.butID999_Click(Nothing, Nothing)
              End Sub)
     End Sub
 
