@@ -6,6 +6,9 @@ Partial Public Class TorreZo
     ''' </summary>
     Const DEVICE_LIST_FILE As String = "DeviceList.txt"
 
+    ' The site that supportLink's text names.
+    Const SUPPORT_SITE As String = "http://www.stagelink.example"
+
 #Region " Connection indicator "
 
     ' conInd shows the link state: green after a good reply, red after a failed transfer, and its
@@ -216,7 +219,13 @@ ErrOut:
     End Sub
 
     Sub supportLink_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles supportLink.LinkClicked
-        Process.Start("http://www.stagelink.example")
+        ' Mono cannot hand a URL to the shell (Process.Start throws "Cannot find the specified
+        ' file"), so on Unix the site goes to xdg-open.
+        If (Environment.OSVersion.Platform = PlatformID.Unix) Then
+            Process.Start(New ProcessStartInfo("xdg-open", SUPPORT_SITE) With {.UseShellExecute = False})
+        Else
+            Process.Start(SUPPORT_SITE)
+        End If
     End Sub
 
 #End Region

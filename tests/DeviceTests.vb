@@ -185,6 +185,23 @@ Public Class WriteDeviceTests
                  End Sub)
         End Using
     End Sub
+
+    <Fact>
+    Sub SupportLinkOpensTheSite()
+        OnUi(Sub()
+                 Dim form = StartForm()
+                 Dim bin As String = Path.Combine(Path.GetTempPath(), "fake-xdg")
+                 Dim opened As String = Path.Combine(bin, "opened")
+                 Directory.CreateDirectory(bin)
+                 File.Delete(opened)
+                 File.WriteAllText(Path.Combine(bin, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" > " & opened & vbLf)
+                 Process.Start("chmod", "+x " & bin & "/xdg-open").WaitForExit()
+                 Environment.SetEnvironmentVariable("PATH", bin & ":" & Environment.GetEnvironmentVariable("PATH"))
+                 form.supportLink_LinkClicked(Nothing, Nothing)
+                 Threading.Thread.Sleep(1000)
+                 Assert.Equal("http://www.stagelink.example", File.ReadAllText(opened).Trim())
+             End Sub)
+    End Sub
 End Class
 
 Public Class PartnerTests
