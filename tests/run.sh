@@ -6,4 +6,6 @@ cd "$(dirname "$0")/.."
 export MSBUILDDISABLENODEREUSE=1 DOTNET_CLI_USE_MSBUILD_SERVER=0 UseSharedCompilation=false
 gcc -shared -fPIC -O2 -o stubs/ptyshim.so stubs/ptyshim.c -ldl
 dotnet build -nologo -v q stubs/DeviceStandIn.vbproj
-LD_PRELOAD=$PWD/stubs/ptyshim.so xvfb-run -a dotnet test tests --blame-hang-timeout 120s
+dotnet build -nologo -v q tests
+# -ac: the test host reaches the display without the auth cookie.
+LD_PRELOAD=$PWD/stubs/ptyshim.so xvfb-run -a -s "-ac -screen 0 1024x768x24" dotnet test tests --no-build --blame-hang-timeout 120s
