@@ -52,7 +52,7 @@ Partial Public Class TorreZo
         DeviceFirmwareVersion = DataRecBuffer(2) * 1000 + DataRecBuffer(3)
         fwVer.Text = DataRecBuffer(2) & "." & DataRecBuffer(3)
         If (DeviceFirmwareVersion < 3000) Then
-            lblFWnote.Text = "Unit Num needs firmware 3.0 or later"
+            lblFWnote.Text = "Unit Num: FW 3.0+"
         End If
         Call IncProgBar(2)
 
