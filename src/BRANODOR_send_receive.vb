@@ -1191,8 +1191,7 @@ Public Module BRANODOR_send_receive
             num = CInt(Val(num_string))
             If num > 100000 Then
                 num -= 1
-            End If
-            If num = 100000 Then
+            ElseIf num = 100000 Then
                 num = 999999
             End If
             num_string = Mid(Str(num), 2)

@@ -4,7 +4,7 @@ Module BRANODOR_xb_support
     ''' again, and ClearxbType resets it to xbUNKNOWN so the next call always reconfigures.
     ''' </summary>
     Private xbType As Byte
-    Const XB_COMMAND_PROCESS_TIME As Byte = 1
+    Const XB_COMMAND_PROCESS_TIME As Byte = 50
     Const XB_SAVE_PROCESS_TIME As Byte = 50
     Public Const xbUNKNOWN As Byte = 0
     Public Const xbTX As Byte = 1

@@ -86,7 +86,7 @@ Partial Public Class TorreZo
             MsgBox("COM Port Problem:" & vbNewLine & ex.Message, MsgBoxStyle.Exclamation, "COM Port Problem")
             Call CloseSerialPort()
 
-            listCOM.SelectedIndex = 0
+            listCOM.SelectedIndex = -1
         End Try
 
     End Sub
