@@ -42,7 +42,7 @@ Module BRANODOR_xb_support
             End With
 
         Catch ex As Exception
-            ComErrors = 1
+            ComErrors = COM_ERROR
             TorreZo.not_connected()
             TorreZo.MessageGeneralComPort(ex.Message)
         End Try

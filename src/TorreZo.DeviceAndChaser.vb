@@ -42,7 +42,7 @@ Partial Public Class TorreZo
         Dim txrxMode As Byte
         Dim value As Integer
 
-        ComErrors = 0
+        ComErrors = COM_NO_ERRORS
         progBar.Value = 0
         Call ClearDisplay()
 
@@ -121,7 +121,7 @@ ErrOut:
         Dim devTypeNum As Integer = DevType.SelectedIndex
         Dim writes As New List(Of Action)
 
-        ComErrors = 0
+        ComErrors = COM_NO_ERRORS
         send_action(0)
         progBar.Value = 10
 
@@ -159,7 +159,7 @@ ErrOut:
     ''' and load current, each 16 bits in hundredths with the high byte first, then the checksum.
     ''' </summary>
     Sub readVFA()
-        ComErrors = 0
+        ComErrors = COM_NO_ERRORS
         Call send_action(ACTION_GET_BATTV)
         Call RecConfigPacket(9)
         If ComErrors Then Exit Sub

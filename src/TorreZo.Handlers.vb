@@ -17,7 +17,7 @@ Partial Public Class TorreZo
     Private Sub MainApp_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If (SerialPort.IsOpen) Then
             ' Placed before Close so that this XBconfig call happens while the port is still open.
-            BRANODOR_xb_support.XBconfig(2, 0, 0)
+            BRANODOR_xb_support.XBconfig(xbRX, 0, 0)
             SerialPort.Close()
         End If
     End Sub
@@ -34,7 +34,7 @@ Partial Public Class TorreZo
                 ' SetSysID ignores 0 and &HFFFF; in that case XBconfig reapplies the unchanged
                 ' updwnComID.
                 Call SetSysID(PUBLIC_ID)
-                Call BRANODOR_xb_support.XBconfig(1, updwnComID.Value, updwnRF.Value)
+                Call BRANODOR_xb_support.XBconfig(xbTX, updwnComID.Value, updwnRF.Value)
         End Select
 
         ' The write, ID and serial-number keys act only with chkReseller checked.
@@ -48,13 +48,13 @@ Partial Public Class TorreZo
                     Call WriteSettings()
                 Case Windows.Forms.Keys.F10
                     Call SetSysID(UpDwnID0.Value)
-                    Call BRANODOR_xb_support.XBconfig(1, updwnComID.Value, updwnRF.Value)
+                    Call BRANODOR_xb_support.XBconfig(xbTX, updwnComID.Value, updwnRF.Value)
                 Case Windows.Forms.Keys.F11
                     Call SetSysID(UpDwnID1.Value)
-                    Call BRANODOR_xb_support.XBconfig(1, updwnComID.Value, updwnRF.Value)
+                    Call BRANODOR_xb_support.XBconfig(xbTX, updwnComID.Value, updwnRF.Value)
                 Case Windows.Forms.Keys.F12
                     Call SetSysID(UpDwnID2.Value)
-                    Call BRANODOR_xb_support.XBconfig(1, updwnComID.Value, updwnRF.Value)
+                    Call BRANODOR_xb_support.XBconfig(xbTX, updwnComID.Value, updwnRF.Value)
 
                 Case Windows.Forms.Keys.PageUp
                     Call BRANODOR_send_receive.Incr_SerialNum()
@@ -161,7 +161,7 @@ Partial Public Class TorreZo
 
                 ' Tab 0 stops both timers, so nothing is sent while a port is being chosen or
                 ' changed.
-                ChaseMode = 0 'Disable the DMX chaser by setting the chase mode to 0
+                ChaseMode = CHASE_OFF 'Disable the DMX chaser
                 TimerVTX.Enabled = False
                 timerKeepAlive.Enabled = False
 
@@ -171,8 +171,8 @@ Partial Public Class TorreZo
                 'KeyPreview = True, global key presses used for sending messages
                 KeyPreview = True
                 butDevRes.Enabled = True
-                Call BRANODOR_xb_support.XBconfig(1, updwnComID.Value, updwnRF.Value) 'Ensure it's open to scan for systems
-                ChaseMode = 0 'Disable the DMX chaser by setting the chase mode to 0
+                Call BRANODOR_xb_support.XBconfig(xbTX, updwnComID.Value, updwnRF.Value) 'Ensure it's open to scan for systems
+                ChaseMode = CHASE_OFF 'Disable the DMX chaser
                 TimerVTX.Enabled = False
 
                 'Added 2010-12-22
@@ -180,7 +180,7 @@ Partial Public Class TorreZo
             Case 3
                 KeyPreview = False
                 butDevRes.Enabled = False
-                Call BRANODOR_xb_support.XBconfig(1, updwnComID.Value, updwnRF.Value) 'Ensure it's open to scan for systems
+                Call BRANODOR_xb_support.XBconfig(xbTX, updwnComID.Value, updwnRF.Value) 'Ensure it's open to scan for systems
 
 
                 'Clear things
@@ -270,17 +270,17 @@ Partial Public Class TorreZo
 
     Sub WriteTypeSerialNumber()
         ' Each later check relies on ComErrors being zero at the start of this run.
-        ComErrors = 0
+        ComErrors = COM_NO_ERRORS
         send_action(0)
         progBar.Value = 10
 
         ' The serial number is written only when the type write had no errors. Progress goes 10,
         ' 20, then 100, and any failure resets it to 0.
         Call WriteType()
-        If (ComErrors = 0) Then
+        If (ComErrors = COM_NO_ERRORS) Then
             Call IncProgBar(10)
             Call WriteSerNum()
-            If (ComErrors = 0) Then
+            If (ComErrors = COM_NO_ERRORS) Then
                 progBar.Value = 100
             Else
                 GoTo ErrOut
@@ -381,7 +381,7 @@ ErrOut:
     End Sub
 
     Sub DoWriteIDs()
-        ComErrors = 0
+        ComErrors = COM_NO_ERRORS
 
         ' The display is cleared before the write and again after any error, so no partial
         ' confirmation stays on screen.
@@ -389,7 +389,7 @@ ErrOut:
 
         Call send_action(0)
         Call WriteIDs()
-        If (ComErrors <> 0) Then
+        If (ComErrors <> COM_NO_ERRORS) Then
             Call ClearIDdisplay()
         End If
 
@@ -406,11 +406,11 @@ ErrOut:
     End Sub
 
     Private Sub lev1_MouseDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lev1.MouseDoubleClick
-        ' Double-click toggles the level between off and full; &H64S is 100 percent.
+        ' Double-click toggles the level between off and full (100 percent).
         If (lev1.Value <> 0) Then
             lev1.Value = 0
         Else
-            lev1.Value = &H64S
+            lev1.Value = 100
         End If
     End Sub
     Sub lev1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lev1.ValueChanged
@@ -429,7 +429,7 @@ ErrOut:
         If (lev2.Value <> 0) Then
             lev2.Value = 0
         Else
-            lev2.Value = &H64S
+            lev2.Value = 100
         End If
     End Sub
     Sub lev2_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lev2.ValueChanged
@@ -448,7 +448,7 @@ ErrOut:
         If (lev3.Value <> 0) Then
             lev3.Value = 0
         Else
-            lev3.Value = &H64S
+            lev3.Value = 100
         End If
     End Sub
 
@@ -469,7 +469,7 @@ ErrOut:
         If (lev4.Value <> 0) Then
             lev4.Value = 0
         Else
-            lev4.Value = &H64S
+            lev4.Value = 100
         End If
     End Sub
 
@@ -490,7 +490,7 @@ ErrOut:
         If (lev5.Value <> 0) Then
             lev5.Value = 0
         Else
-            lev5.Value = &H64S
+            lev5.Value = 100
         End If
     End Sub
 
@@ -511,7 +511,7 @@ ErrOut:
         If (lev6.Value <> 0) Then
             lev6.Value = 0
         Else
-            lev6.Value = &H64S
+            lev6.Value = 100
         End If
     End Sub
     Sub lev6_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lev6.ValueChanged

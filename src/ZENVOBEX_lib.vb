@@ -37,9 +37,9 @@ Module ZENVOBEX_lib
     Public Function Make8(ByVal input As Integer, ByVal offset As Byte) As Byte
         Select Case offset
             Case 2
-                Return (input >> &H10) And &HFF
+                Return (input >> 16) And &HFF
             Case 1
-                Return (input >> &H8) And &HFF
+                Return (input >> 8) And &HFF
             Case 0
                 Return input And &HFF
         End Select
