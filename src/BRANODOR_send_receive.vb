@@ -166,7 +166,7 @@ Public Module BRANODOR_send_receive
 
             For i = 0 To 4
                 If (TorreZo.diagDec.Checked = True) Then
-                    temp &= Str(CInt(DataBuffer(i)))
+                    temp &= Str(DataBuffer(i))
                 Else
                     temp &= " " & Hex(DataBuffer(i))
                 End If
@@ -218,7 +218,7 @@ Public Module BRANODOR_send_receive
 
             For i = 0 To 5
                 If (TorreZo.diagDec.Checked = True) Then
-                    temp &= Str(CInt(DataBuffer(i)))
+                    temp &= Str(DataBuffer(i))
                 Else
                     temp &= " " & Hex(DataBuffer(i))
                 End If
@@ -299,7 +299,7 @@ Public Module BRANODOR_send_receive
 
                 For i = 0 To 5
                     If (TorreZo.diagDec.Checked = True) Then
-                        temp &= Str(CInt(DataBuffer(i)))
+                        temp &= Str(DataBuffer(i))
                     Else
                         temp &= " " & Hex(DataBuffer(i))
                     End If
@@ -320,7 +320,7 @@ Public Module BRANODOR_send_receive
             ' returns 0 and sets ComErrors.
             rdvalue16 = get_E2data8(E2addr)
 
-            retries -= CByte(1) 'this isn't a for loop because need to check
+            retries -= 1 'this isn't a for loop because need to check
             'input buffer after each pass
             TorreZo.sendRetries.Text = Str(retries)
             TorreZo.sendRetries.Refresh()
@@ -374,7 +374,7 @@ Public Module BRANODOR_send_receive
 
                 For i = 0 To 6
                     If (TorreZo.diagDec.Checked = True) Then
-                        temp &= Str(CInt(DataBuffer(i)))
+                        temp &= Str(DataBuffer(i))
                     Else
                         temp &= " " & Hex(DataBuffer(i))
                     End If
@@ -393,7 +393,7 @@ Public Module BRANODOR_send_receive
             ' Readback uses the module-level UnitNum through get_E2data8, not the UnitNum argument
             ' of this routine.
             rdvalue16 = get_E2data8(E2addr)
-            retries -= CByte(1) 'this isn't a for loop because need to check
+            retries -= 1 'this isn't a for loop because need to check
             'input buffer after each pass
             TorreZo.sendRetries.Text = Str(retries)
             TorreZo.sendRetries.Refresh()
@@ -465,7 +465,7 @@ Public Module BRANODOR_send_receive
 
                 For i = 0 To 5
                     If (TorreZo.diagDec.Checked = True) Then
-                        temp &= Str(CInt(DataBuffer(i)))
+                        temp &= Str(DataBuffer(i))
                     Else
                         temp &= " " & Hex(DataBuffer(i))
                     End If
@@ -502,7 +502,7 @@ Public Module BRANODOR_send_receive
 
                 For i = 0 To 4
                     If (TorreZo.diagDec.Checked = True) Then
-                        temp &= Str(CInt(DataRecBuffer(i)))
+                        temp &= Str(DataRecBuffer(i))
                     Else
                         temp &= " " & Hex(DataRecBuffer(i))
                     End If
@@ -534,7 +534,7 @@ Public Module BRANODOR_send_receive
                 TorreZo.MessageGeneralComPort(ex.Message)
             End Try
 
-            retries -= CByte(1)
+            retries -= 1
 
             'display status on diagnostic window
             TorreZo.recRetries.Text = Str(retries)
@@ -556,7 +556,7 @@ Public Module BRANODOR_send_receive
         Else
             TorreZo.not_connected()
             ComErrors = COM_ERROR
-            Return (CByte(0))
+            Return (0)
         End If
     End Function
 
@@ -608,7 +608,7 @@ Public Module BRANODOR_send_receive
 
                 For i = 0 To 6
                     If (TorreZo.diagDec.Checked = True) Then
-                        temp &= Str(CInt(DataBuffer(i)))
+                        temp &= Str(DataBuffer(i))
                     Else
                         temp &= " " & Hex(DataBuffer(i))
                     End If
@@ -645,7 +645,7 @@ Public Module BRANODOR_send_receive
 
                 For i = 0 To 5
                     If (TorreZo.diagDec.Checked = True) Then
-                        temp &= Str(CInt(DataRecBuffer(i)))
+                        temp &= Str(DataRecBuffer(i))
                     Else
                         temp &= " " & Hex(DataRecBuffer(i))
                     End If
@@ -674,7 +674,7 @@ Public Module BRANODOR_send_receive
                 TorreZo.MessageGeneralComPort(ex.Message)
             End Try
 
-            retries -= CByte(1)
+            retries -= 1
 
             'display status on diagnostic window
             TorreZo.recRetries.Text = Str(retries)
@@ -737,7 +737,7 @@ Public Module BRANODOR_send_receive
 
             For i = 0 To 4
                 If (TorreZo.diagDec.Checked = True) Then
-                    temp &= Str(CInt(DataBuffer(i)))
+                    temp &= Str(DataBuffer(i))
                 Else
                     temp &= " " & Hex(DataBuffer(i))
                 End If
@@ -766,12 +766,9 @@ Public Module BRANODOR_send_receive
         Dim checksum As Single
         Dim i As Byte
         Dim temp As String
-        Dim calcbytes() As Byte
 
         i = 0
         temp = ""
-
-        ReDim calcbytes(128)
 
         'look for response to read
         Try
@@ -802,7 +799,7 @@ Public Module BRANODOR_send_receive
 
                 'create the printable data
                 If (TorreZo.diagDec.Checked = True) Then
-                    temp &= Str(CInt(DataRecBuffer(i)))
+                    temp &= Str(DataRecBuffer(i))
                 Else
                     temp &= " " & Hex(DataRecBuffer(i))
                 End If
@@ -1112,12 +1109,8 @@ Public Module BRANODOR_send_receive
 
     Public Sub WriteSerNum()
         Dim serNumStringCurrent As Char
-        Dim serNumStringBytes As Byte
-        Dim serNumByte As Byte
         Dim serNumIdx As Integer
 
-        serNumStringBytes = 0
-        serNumByte = 0
         For serNumIdx = 0 To 19
 
             ' Past the end of the text, Mid returns an empty string and CChar turns it into a null
@@ -1129,9 +1122,6 @@ Public Module BRANODOR_send_receive
             If serNumStringCurrent = ControlChars.NullChar Then
                 serNumStringCurrent = Chr(32)
             End If
-
-            'serial number string
-            serNumStringBytes += 4
 
             'send the serial number data
             send_E2data8(CByte(E2SERNUM + serNumIdx), Asc(serNumStringCurrent))
@@ -1229,12 +1219,8 @@ Public Module BRANODOR_send_receive
 
     Public Sub WriteDevName()
         Dim devNameStringCurrent As Char
-        Dim devNameStringBytes As Byte
-        Dim devNameByte As Byte
         Dim devNameIdx As Integer
 
-        devNameStringBytes = 0
-        devNameByte = 0
         For devNameIdx = 0 To 19
 
             devNameStringCurrent = CChar(Mid(TorreZo.DevName.Text, devNameIdx + 1, 1))
@@ -1243,9 +1229,6 @@ Public Module BRANODOR_send_receive
             If devNameStringCurrent = ControlChars.NullChar Then
                 devNameStringCurrent = Chr(32)
             End If
-
-            'device name string
-            devNameStringBytes += 4
 
             'send the device name data
             send_E2data8(CByte(E2DEVNAME + devNameIdx), Asc(devNameStringCurrent))
@@ -1318,7 +1301,7 @@ Public Module BRANODOR_send_receive
         ' 16-bit one's complement of the sum of 66 bytes. The sum is at most 66 × 255 = 16830,
         ' which fits in UInt16. For Group 0 with all channels zero, the sum is 170 + 80 = 250 and
         ' the result is &HFF05.
-        checksum = CInt(checksum) And CInt(&HFFFF) Xor CInt(&HFFFF)
+        checksum = checksum And &HFFFF Xor &HFFFF
         DataBuffer(66) = Make8(checksum, 1)
         DataBuffer(67) = Make8(checksum, 0)
 

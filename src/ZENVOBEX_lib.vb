@@ -50,7 +50,7 @@ Module ZENVOBEX_lib
     ''' </summary>
     Public Sub delay_ms(ByVal period As UInt16)
 
-        Thread.Sleep(CInt(period))
+        Thread.Sleep(period)
 
     End Sub
 
