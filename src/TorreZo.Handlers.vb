@@ -234,11 +234,9 @@ Partial Public Class TorreZo
     End Sub
 
     Sub listCOM_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles listCOM.SelectedIndexChanged
-        ' After a port change, type info read through the old port no longer applies, so it is
-        ' cleared next.
         Call OpenSerialPort(listCOM.Text)         'Reopen port on selected port
 
-        'Clear all the display info since we changed COM ports
+        ' The radio on the new port is not set up yet, so the next XBconfig writes its mode again.
         Call ClearxbType()
 
         lblCOM.Text = listCOM.Text
@@ -315,8 +313,7 @@ ErrOut:
 
     Sub updwnComID_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles updwnComID.ValueChanged
 
-        ' The type info on screen belongs to the previous ID, so it is cleared when the ID
-        ' changes.
+        ' The radio still holds the previous ID, so the next XBconfig writes its set-up again.
         Call ClearxbType()
 
         ' Shown in hex; 999 displays as 3E7.
@@ -324,8 +321,7 @@ ErrOut:
     End Sub
 
     Sub updwnRF_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles updwnRF.ValueChanged
-        ' The type info on screen belongs to the previous RF setting, so it is cleared when the
-        ' setting changes.
+        ' The radio still holds the previous RF power, so the next XBconfig writes its set-up again.
         Call ClearxbType()
 
     End Sub
